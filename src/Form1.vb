@@ -42,6 +42,7 @@ Public Class Form1
         Next
         ' The copy below runs on the UI thread, so the form is blocked until it ends.
         Form2.Show()
+        Timer1.Enabled = timState
 
 
         ' bQuiet is True, so there is no overwrite prompt and files with the same name are
@@ -146,6 +147,7 @@ Public Class Form1
         count = count + 1
         ' Greater than 20 means the 21st tick launches the batch file.
         If count > 20 Then
+            Timer1.Enabled = False
             Try
                 ' The relative name is resolved against the current working directory.
                 Process.Start("oarsstart.bat")

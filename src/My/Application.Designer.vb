@@ -1,0 +1,15 @@
+Namespace My
+
+    'Starts the program with Form1 as its main form.
+    Partial Friend Class MyApplication
+
+        Public Sub New()
+            MyBase.New(Global.Microsoft.VisualBasic.ApplicationServices.AuthenticationMode.Windows)
+            Me.SaveMySettingsOnExit = True
+        End Sub
+
+        Protected Overrides Sub OnCreateMainForm()
+            Me.MainForm = Global.oars_installer.Form1
+        End Sub
+    End Class
+End Namespace
