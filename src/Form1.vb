@@ -42,15 +42,18 @@ Public Class Form1
         Next
         ' The copy below runs on the UI thread, so the form is blocked until it ends.
         Form2.Show()
-        Timer1.Enabled = timState
 
 
         ' bQuiet is True, so there is no overwrite prompt and files with the same name are
         ' replaced.
-        CopyDirectory(currentPath, destinationPath, True)
+        If Not CopyDirectory(currentPath, destinationPath, True) Then
+            MsgBox("Some files could not be copied. The application was not installed completely")
+            Me.Close()
+            Exit Sub
+        End If
         Label2.Text = "Application copied successfully.."
         MsgBox("Application copied successfully..Click on OK to finish")
-        End
+        Timer1.Enabled = timState
 
 
     End Sub
@@ -88,12 +91,14 @@ Public Class Form1
 
     ''' <summary>
     ''' Recursively copies the contents of Src into Dest and creates Dest if needed. Throws
-    ''' DirectoryNotFoundException when Src is missing. Returns True on completion, or False if the
-    ''' prompt is cancelled.
+    ''' DirectoryNotFoundException when Src is missing. Skips the folder being installed into when it
+    ''' lies inside Src. Returns True when all was copied, or False if a file could not be copied or
+    ''' the prompt is cancelled.
     ''' </summary>
     Function CopyDirectory(ByVal Src As String, ByVal Dest As String, Optional ByVal bQuiet As Boolean = False) As Boolean
         Dim sFile As String
         Dim aFileList() As String
+        Dim bResult As Boolean = True
 
         If Not System.IO.Directory.Exists(Src) Then
             Throw New System.IO.DirectoryNotFoundException("The directory " & Src & " does not exists")
@@ -117,20 +122,23 @@ Public Class Form1
         aFileList = System.IO.Directory.GetFileSystemEntries(Src)
 
         For Each sFile In aFileList
+            ' The folder installed into is not copied into itself when it lies inside the source.
+            If sFile = destinationPath Then Continue For
             If System.IO.Directory.Exists(sFile) Then
                 'Recursive call for the subfolder
-                CopyDirectory(sFile, Dest & System.IO.Path.GetFileName(sFile), True)
+                If Not CopyDirectory(sFile, Dest & System.IO.Path.GetFileName(sFile), True) Then bResult = False
             Else
                 Try
-                    ' A file that fails to copy does not stop the loop.
+                    ' A file that fails to copy does not stop the loop, but the result is False.
                     System.IO.File.Copy(sFile, Dest & System.IO.Path.GetFileName(sFile), True)
                 Catch ex As Exception
                     If IO.File.Exists(sFile) Then
+                        bResult = False
                     End If
                 End Try
             End If
         Next
-        Return True
+        Return bResult
     End Function
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click

@@ -13,21 +13,27 @@ Public Class Form1Tests
         Return path
     End Function
 
-    ' Shows a Form1 and clicks Browse; the test's own timer closes the folder dialog as a cancel,
-    ' so the dialog's SelectedPath is what the user had picked.
+    ' A timer of the test's own that closes each dialog or message box that opens, as a cancel.
+    Private Shared Function CloseDialogs() As Timer
+        Dim closer As New Timer() With {.Interval = 300}
+        AddHandler closer.Tick, Sub()
+                                    For Each open As Form In Application.OpenForms
+                                        If open.Modal Then open.Close() : Exit For
+                                    Next
+                                End Sub
+        closer.Start()
+        Return closer
+    End Function
+
+    ' Shows a Form1 and clicks Browse; the folder dialog is closed as a cancel, so the dialog's
+    ' SelectedPath is what the user had picked.
     Private Shared Function Browse(ByVal picked As String) As Form1
         Dim form As New Form1()
         form.Show()
         form.FolderBrowserDialog1.SelectedPath = picked
-        Dim closer As New Timer() With {.Interval = 300}
-        AddHandler closer.Tick, Sub()
-                                    For Each open As Form In Application.OpenForms
-                                        If open IsNot form Then open.Close() : Exit For
-                                    Next
-                                End Sub
-        closer.Start()
-        form.Button2.PerformClick()
-        closer.Dispose()
+        Using closer As Timer = CloseDialogs()
+            form.Button2.PerformClick()
+        End Using
         Return form
     End Function
 
@@ -83,22 +89,48 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub TimerLaunchesOarsstartOnceAndCloses()
+    Public Sub CopyDirectoryGoesOnPastALockedFileAndReturnsFalse()
+        Dim source As String = NewFolder()
+        Dim target As String = NewFolder()
+        Directory.CreateDirectory(Path.Combine(source, "lib"))
+        File.WriteAllText(Path.Combine(source, "lib", "client.jar"), "jar")
+        File.WriteAllText(Path.Combine(source, "oarsstart.bat"), "new")
+        Directory.CreateDirectory(Path.Combine(target, "lib"))
+        File.WriteAllText(Path.Combine(target, "lib", "client.jar"), "old")
+
+        Using locked As New FileStream(Path.Combine(target, "lib", "client.jar"), FileMode.Open, FileAccess.Read, FileShare.None),
+              form As New Form1()
+            Assert.False(form.CopyDirectory(source, target, True))
+        End Using
+        Assert.Equal("new", File.ReadAllText(Path.Combine(target, "oarsstart.bat")))
+    End Sub
+
+    ' The target lies inside the folder being copied, which must not be copied into itself.
+    <Fact>
+    Public Sub InstallCopiesTheStartFolderSaysSoAndLaunchesOarsstartOnce()
         Dim client As String = NewFolder()
+        Dim target As String = Path.Combine(client, "installed")
+        Directory.CreateDirectory(target)
+        Directory.CreateDirectory(Path.Combine(client, "lib"))
+        File.WriteAllText(Path.Combine(client, "lib", "client.jar"), "jar")
         Dim script As String = Path.Combine(client, "oarsstart.bat")
         File.WriteAllText(script, "#!/bin/sh" & vbLf & "echo launched >> marker" & vbLf)
         Process.Start("chmod", "+x " & script).WaitForExit()
         Dim previous As String = Directory.GetCurrentDirectory()
         Directory.SetCurrentDirectory(client)
         Try
-            Dim form As New Form1()
-            form.Show()
-            form.Timer1.Enabled = True
-            Dim deadline As Date = Date.Now.AddSeconds(20)
-            While Not form.IsDisposed AndAlso Date.Now < deadline
-                Application.DoEvents()
-                Threading.Thread.Sleep(20)
-            End While
+            Dim form As Form1 = Browse(target)
+            Using closer As Timer = CloseDialogs()
+                form.Button1.PerformClick()
+                Assert.Equal("Application copied successfully..", form.Label2.Text)
+                Assert.Equal("jar", File.ReadAllText(Path.Combine(target, "lib", "client.jar")))
+                Assert.False(Directory.Exists(Path.Combine(target, "installed")))
+                Dim deadline As Date = Date.Now.AddSeconds(20)
+                While Not form.IsDisposed AndAlso Date.Now < deadline
+                    Application.DoEvents()
+                    Threading.Thread.Sleep(20)
+                End While
+            End Using
             Assert.True(form.IsDisposed)
             Threading.Thread.Sleep(1000)
             Assert.Equal({"launched"}, File.ReadAllLines(Path.Combine(client, "marker")))
